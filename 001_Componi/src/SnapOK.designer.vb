@@ -1,6 +1,66 @@
 Partial Class SnapOK
     Inherits System.Windows.Forms.Form
 #Region "Codice generato da Progettazione Windows Form "
+    <System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents IdentazioneHTMLToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuend As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuHelpHtml As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Picture4 As System.Windows.Forms.PictureBox
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents File1OLD As Microsoft.VisualBasic.Compatibility.VB6.FileListBox
+    Friend WithEvents Frame2 As System.Windows.Forms.GroupBox
+    Friend WithEvents _Option1_0 As System.Windows.Forms.RadioButton
+    Friend WithEvents _Option1_4 As System.Windows.Forms.RadioButton
+    Friend WithEvents _Option1_3 As System.Windows.Forms.RadioButton
+    Friend WithEvents _Option1_2 As System.Windows.Forms.RadioButton
+    Friend WithEvents _Option1_1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label1 As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+    Friend WithEvents Option1 As Microsoft.VisualBasic.Compatibility.VB6.RadioButtonArray
+    Friend WithEvents SSTab1 As System.Windows.Forms.TabControl
+    Friend WithEvents _SSTab1_TabPage0 As System.Windows.Forms.TabPage
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents _SSTab1_TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Image1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Progress As AxComctlLib.AxProgressBar
+    Private SRiga As String
+    Private TextLine As String
+    Private G As Integer
+    Private Mdata As String
+    Private MySize As Long
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container

@@ -1,0 +1,68 @@
+''' <summary>
+''' Each test starts SnapOK the way the program does, on a folder of its own, with the program's
+''' folder cleared of Default.ini and INI. Message boxes are answered by the test itself.
+''' </summary>
+Public MustInherit Class FormTest
+    Implements IDisposable
+
+    ' Beside the program, as SnapOK sees it.
+    Protected ReadOnly ProgramFolder As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c)
+    Protected ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly forms As New List(Of Form)
+
+    Protected Sub New()
+        File.Delete(Path.Combine(ProgramFolder, "Default.ini"))
+        If Directory.Exists(Path.Combine(ProgramFolder, "INI")) Then Directory.Delete(Path.Combine(ProgramFolder, "INI"), True)
+        Directory.CreateDirectory(Folder)
+    End Sub
+
+    ''' <summary>Writes a file in the test's folder (or beside the program) and returns its path.</summary>
+    Protected Function Write(ByVal name As String, ByVal ParamArray lines() As String) As String
+        Dim file As String = If(Path.IsPathRooted(name), name, Path.Combine(Folder, name))
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        IO.File.WriteAllLines(file, lines)
+        Return file
+    End Function
+
+    ''' <summary>Opens the window as My.Application does, then shows it.</summary>
+    Friend Function Start() As Componi.SnapOK
+        Dim form As New Componi.SnapOK()
+        forms.Add(form)
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    ''' <summary>Opens the window on Folder, saved as the last folder in INI\Defaultdir.INI.</summary>
+    Friend Function StartOnFolder() As Componi.SnapOK
+        Write(Path.Combine(ProgramFolder, "INI", "Defaultdir.INI"), Folder)
+        Return Start()
+    End Function
+
+    ''' <summary>Runs action, answering each message box it opens; returns the boxes' texts.</summary>
+    Protected Function Answering(ByVal answer As DialogResult, ByVal action As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub()
+                                       For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                           Dim text = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                           If text IsNot Nothing AndAlso box.Visible Then
+                                               texts.Add(CStr(text.GetValue(box)))
+                                               box.DialogResult = answer
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
+            action()
+        End Using
+        Return texts
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each form In forms
+            form.Dispose()
+        Next
+        ChDir(ProgramFolder)
+        Directory.Delete(Folder, True)
+    End Sub
+End Class
