@@ -6,7 +6,7 @@ Partial Friend Class SnapOK
     ''' Writes one HTML page per selected file into the Appoggio subfolder of Dir1.Path, then builds
     ''' the index page in that folder.
     ''' </summary>
-    Private Sub mnuHTML_Click_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub mnuHTML_Click_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHTML.Click
         Dim Appoggio As String
         Dim Indice As Integer
         Dim Sql As Object

@@ -52,7 +52,7 @@ Partial Friend Class SnapOK
         CheckControlla()
     End Sub
 
-    Private Sub TestNumeri_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TestNumeri_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TestNumeri.CheckedChanged
         ' Panel1 stays editable only while TestNumeri is checked.
         If TestNumeri.Checked = True Then
             Panel1.Enabled = True
@@ -61,11 +61,11 @@ Partial Friend Class SnapOK
         End If
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Panel1.Visible = False
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim RispostaRiporta As Long
         ' Each box's Tag holds its default value, which is copied back only after a Yes answer.
         RispostaRiporta = MsgBox("Sei sicuro di voler ripristinare i dati di stampa di default?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Ripristino in corso")
@@ -91,7 +91,7 @@ Partial Friend Class SnapOK
     End Sub
 
 
-    Private Sub Button6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+    Private Sub Button6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Output mode replaces any existing Default.ini. Line n holds TextBox n, so the order of
         ' these writes is the file format.
         FileOpen(10, My.Application.Info.DirectoryPath & "\Default.ini", OpenMode.Output)

@@ -26,6 +26,7 @@ Partial Class SnapOK
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
     Friend WithEvents IdentazioneHTMLToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHTML As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuend As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuHelpHtml As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Picture4 As System.Windows.Forms.PictureBox
@@ -86,6 +87,7 @@ Partial Class SnapOK
         Me.MainMenu1 = New System.Windows.Forms.MenuStrip
         Me.mnuSeleziona = New System.Windows.Forms.ToolStripMenuItem
         Me.IdentazioneHTMLToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuHTML = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuend = New System.Windows.Forms.ToolStripMenuItem
         Me.MnuHelpHtml = New System.Windows.Forms.ToolStripMenuItem
         Me.Picture4 = New System.Windows.Forms.PictureBox
@@ -334,7 +336,7 @@ Partial Class SnapOK
         '
         'MainMenu1
         '
-        Me.MainMenu1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSeleziona, Me.IdentazioneHTMLToolStripMenuItem, Me.mnuend, Me.MnuHelpHtml})
+        Me.MainMenu1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSeleziona, Me.IdentazioneHTMLToolStripMenuItem, Me.mnuHTML, Me.mnuend, Me.MnuHelpHtml})
         Me.MainMenu1.Location = New System.Drawing.Point(0, 0)
         Me.MainMenu1.Name = "MainMenu1"
         Me.MainMenu1.Padding = New System.Windows.Forms.Padding(10, 3, 0, 3)
@@ -353,6 +355,12 @@ Partial Class SnapOK
         Me.IdentazioneHTMLToolStripMenuItem.Size = New System.Drawing.Size(139, 21)
         Me.IdentazioneHTMLToolStripMenuItem.Text = "Identazione HTML"
         Me.IdentazioneHTMLToolStripMenuItem.Visible = False
+        '
+        'mnuHTML
+        '
+        Me.mnuHTML.Name = "mnuHTML"
+        Me.mnuHTML.Size = New System.Drawing.Size(158, 21)
+        Me.mnuHTML.Text = "Documentazione HTML"
         '
         'mnuend
         '

@@ -184,14 +184,14 @@ Errore:
 			C2 = CStr(Int(Pag / 3))
 			C3 = CStr(Int(Pag / 3))
 			C1 = Int(Pag / 3)
-			Pag = Pag - (CDbl(C2 + C3) + C1)
+			Pag = Pag - (CDbl(C2) + CDbl(C3) + C1)
 			If Pag > 0 And (Pag = 1) Then
 				C2 = CStr(CDbl(C2) + 1)
 			ElseIf Pag > 0 And (Pag = 2) Then 
 				C2 = CStr(CDbl(C2) + 1)
 				C3 = CStr(CDbl(C3) + 1)
 			End If
-			C3 = C2 & C3
+			C3 = CStr(CDbl(C2) + CDbl(C3))
 		ElseIf Pag = 2 Then 
 			C2 = CStr(1)
 			C3 = CStr(2)

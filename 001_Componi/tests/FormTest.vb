@@ -39,6 +39,13 @@ Public MustInherit Class FormTest
         Return Start()
     End Function
 
+    ''' <summary>Opens the window and then Folder in the folder list, as a double-click on it does.</summary>
+    Friend Function StartInFolder() As Componi.SnapOK
+        Dim form = StartOnFolder()
+        form.Dir1.Path = Folder
+        Return form
+    End Function
+
     ''' <summary>Runs action, answering each message box it opens; returns the boxes' texts.</summary>
     Protected Function Answering(ByVal answer As DialogResult, ByVal action As Action) As List(Of String)
         Dim texts As New List(Of String)
@@ -57,6 +64,18 @@ Public MustInherit Class FormTest
         End Using
         Return texts
     End Function
+
+    ''' <summary>Raises a control's event as a user's action would, e.g. "OnClick" or "OnDoubleClick".</summary>
+    Protected Shared Sub Raise(ByVal control As Control, ByVal onEvent As String)
+        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Picks a file in the list of projects and pages, as a click on it does.</summary>
+    Friend Shared Sub Pick(ByVal form As Componi.SnapOK, ByVal name As String)
+        form.File1Leggi.SelectedIndex = form.File1Leggi.Items.IndexOf(name)
+        Raise(form.File1Leggi, "OnClick")
+    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each form In forms
