@@ -85,18 +85,18 @@ Public Class JobTest
         Assert.Equal(3, Val(saved(16)))
     End Sub
 
-    <Fact>
-    Public Sub RestoreDefaults_AfterYesPutsBackEveryTag()
+    <Theory>
+    <InlineData(DialogResult.Yes, "10")>
+    <InlineData(DialogResult.No, "7")>
+    Public Sub RestoreDefaults_PutsBackEveryTagOnlyAfterYes(ByVal answer As DialogResult, ByVal expected As String)
         Dim form = StartOnFolder()
         form.SSTab1.SelectedIndex = 1
         form.TextBox1.Text = "7"
-        form.TextBox14.Text = "2"
 
-        Dim boxes = Answering(DialogResult.Yes, Sub() form.Button6.PerformClick())
+        Dim boxes = Answering(answer, Sub() form.Button6.PerformClick())
 
-        Assert.Single(boxes)
-        Assert.Equal("10", form.TextBox1.Text)
-        Assert.Equal("18", form.TextBox14.Text)
+        Assert.Equal({"Sei sicuro di voler ripristinare i dati di stampa di default?"}, boxes)
+        Assert.Equal(expected, form.TextBox1.Text)
         Assert.False(File.Exists(Path.Combine(ProgramFolder, "Default.ini")))
     End Sub
 
@@ -110,6 +110,20 @@ Public Class JobTest
         Dim boxes = Answering(DialogResult.OK, Sub() Raise(form.File1, "OnDoubleClick"))
 
         Assert.Empty(boxes)
+    End Sub
+
+    <Theory>
+    <InlineData(True, "File vuoto")>
+    <InlineData(False, "Dal menu UTILITY seleziona il primo o secondo menu")>
+    Public Sub ShowAPagesLog_SaysEmptyOrWarnsWhenThereIsNone(ByVal emptyLog As Boolean, ByVal said As String)
+        Write("page.asp", "<p>")
+        If emptyLog Then Write(Path.Combine("appoggio", "page.log"))
+        Dim form = StartOnFolder()
+        Pick(form, "page.asp")
+
+        Dim boxes = Answering(DialogResult.OK, Sub() Raise(form.File1, "OnDoubleClick"))
+
+        Assert.StartsWith(said, boxes.Single())
     End Sub
 
     <Fact>

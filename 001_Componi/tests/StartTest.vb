@@ -13,4 +13,13 @@ Public Class StartTest
             Assert.Equal(CStr(20 + box), form.Controls.Find("TextBox" & box, True).Single().Text)
         Next
     End Sub
+
+    <Fact>
+    Public Sub Start_WithNothingSaved_MakesTheIniFolderAndKeepsTheDefaults()
+        Dim form = Start()
+
+        Assert.True(Directory.Exists(Path.Combine(ProgramFolder, "INI")))
+        Assert.Equal("10", form.TextBox1.Text)
+        Assert.Equal("18", form.TextBox14.Text)
+    End Sub
 End Class

@@ -127,7 +127,10 @@ namespace MSAdodcLib {
         /// Unadvises every sink still in the list and releases the connection point. As a
         /// finalizer's body it lets no exception out.
         /// </summary>
+        // Dispose calls this by name, which it could not do with a C# destructor.
+#pragma warning disable CS0465
         private void Finalize() {
+#pragma warning restore CS0465
             System.Threading.Monitor.Enter(this);
             try {
                 System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = m_ConnectionPoint;

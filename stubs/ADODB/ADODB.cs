@@ -2,16 +2,12 @@
 // only what the ADO Data Control's events name: the reason and status enums, Recordset and Error.
 namespace ADODB {
     public enum EventReasonEnum {
-        adRsnAddNew = 1,
-        adRsnDelete = 2,
-        adRsnUpdate = 3,
         adRsnMove = 10,
     }
 
     public enum EventStatusEnum {
         adStatusOK = 1,
         adStatusErrorsOccurred = 2,
-        adStatusCantDeny = 3,
         adStatusCancel = 4,
         adStatusUnwantedEvent = 5,
     }
