@@ -67,7 +67,7 @@ Public MustInherit Class FormTest
 
     ''' <summary>Raises a control's event as a user's action would, e.g. "OnClick" or "OnDoubleClick".</summary>
     Protected Shared Sub Raise(ByVal control As Control, ByVal onEvent As String)
-        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+        control.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
         Application.DoEvents()
     End Sub
 

@@ -20,6 +20,16 @@ Public Class JobTest
     End Sub
 
     <Fact>
+    Public Sub Browse_ChoosingADriveOpensItsRoot()
+        Dim form = StartOnFolder()
+
+        Raise(form.Drive1, "OnSelectedIndexChanged")
+
+        Assert.Equal(Path.GetPathRoot(Folder), form.Dir1.Path)
+        Assert.Equal(form.Drive1.Drive, form.Dir1.Path)
+    End Sub
+
+    <Fact>
     Public Sub ReadAProject_ListsItsFilesAllSelected()
         Write("Shop.vbp", "Type=Exe", "Form=Main.frm", "Module=Tools; Tools.bas", "Class=Cart; Cart.cls", "Startup=""Main""")
         Dim form = StartInFolder()

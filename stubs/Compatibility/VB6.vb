@@ -60,7 +60,7 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
             End Set
         End Property
 
-        Public Overrides Sub Refresh()
+        Public Shadows Sub Refresh()
             Items.Clear()
             If Directory.GetParent(m_Path) IsNot Nothing Then Items.Add(Up)
             Dim folders() As String = Directory.GetDirectories(m_Path)
@@ -74,11 +74,10 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
         Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
             MyBase.OnDoubleClick(e)
             If SelectedItem Is Nothing Then Return
-            If CStr(SelectedItem) = Up Then
-                Path = Directory.GetParent(m_Path).FullName
-            Else
-                Path = IO.Path.Combine(m_Path, CStr(SelectedItem))
-            End If
+            Dim folder As String = CStr(SelectedItem)
+            ' The folder opens once the click is done, so the list's own selection events come
+            ' before Change, as on Windows.
+            BeginInvoke(New Action(Sub() Path = If(folder = Up, Directory.GetParent(m_Path).FullName, IO.Path.Combine(m_Path, folder))))
         End Sub
     End Class
 
@@ -109,7 +108,7 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
             End Set
         End Property
 
-        Public Overrides Sub Refresh()
+        Public Shadows Sub Refresh()
             Items.Clear()
             Dim files() As String = Directory.GetFiles(m_Path)
             Array.Sort(files, StringComparer.OrdinalIgnoreCase)
