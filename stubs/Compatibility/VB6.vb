@@ -115,8 +115,8 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
             For Each f As String In files
                 Dim name As String = IO.Path.GetFileName(f)
                 For Each mask As String In m_Pattern.Split(";"c)
-                    ' As on Windows, "*.*" also takes names with no dot and case does not count.
-                    If mask.Trim() <> "" AndAlso (mask.Trim() = "*.*" OrElse LCase(name) Like LCase(mask.Trim())) Then
+                    ' As on Windows, case does not count.
+                    If LCase(name) Like LCase(mask.Trim()) Then
                         Items.Add(name)
                         Exit For
                     End If
