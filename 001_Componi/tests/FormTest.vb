@@ -16,13 +16,12 @@ Public MustInherit Class FormTest
         Directory.CreateDirectory(Folder)
     End Sub
 
-    ''' <summary>Writes a file in the test's folder (or beside the program) and returns its path.</summary>
-    Protected Function Write(ByVal name As String, ByVal ParamArray lines() As String) As String
+    ''' <summary>Writes a file in the test's folder (or beside the program).</summary>
+    Protected Sub Write(ByVal name As String, ByVal ParamArray lines() As String)
         Dim file As String = If(Path.IsPathRooted(name), name, Path.Combine(Folder, name))
         Directory.CreateDirectory(Path.GetDirectoryName(file))
         IO.File.WriteAllLines(file, lines)
-        Return file
-    End Function
+    End Sub
 
     ''' <summary>Opens the window as My.Application does, then shows it.</summary>
     Friend Function Start() As Componi.SnapOK

@@ -126,19 +126,16 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
         End Sub
     End Class
 
-    ''' <summary>Keeps the index of each control of a VB6 control array.</summary>
+    ''' <summary>A VB6 control array; SnapOK only sets the indexes and never reads them back.</summary>
     Public MustInherit Class ControlArray
         Inherits Component
         Implements ISupportInitialize
-
-        Private ReadOnly m_Index As New Dictionary(Of Control, Short)
 
         Protected Sub New(ByVal container As IContainer)
             container.Add(Me)
         End Sub
 
         Public Sub SetIndex(ByVal item As Control, ByVal index As Short)
-            m_Index(item) = index
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
