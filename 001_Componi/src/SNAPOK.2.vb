@@ -3,7 +3,7 @@ Option Explicit On
 Partial Friend Class SnapOK
 	Inherits System.Windows.Forms.Form
     ''' <summary>
-    ''' Writes one HTML page per selected file into the Appoggio subfolder of Dir1.Path, then builds
+    ''' Writes one HTML page per selected file into the appoggio subfolder of Dir1.Path, then builds
     ''' the index page in that folder.
     ''' </summary>
     Private Sub mnuHTML_Click_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHTML.Click
@@ -42,15 +42,15 @@ Partial Friend Class SnapOK
         If txS > 0 Then
             ' Dir with a wildcard returns "" both when the folder is missing and when it is empty.
             ' OK.LOG is written so later runs find a file and skip MkDir.
-            If Dir(Dir1.Path & "\Appoggio\*.*") = "" Then
+            If Dir(Dir1.Path & "\appoggio\*.*") = "" Then
                 ' MkDir takes a relative name, so the current directory must be Dir1.Path first.
                 ChDir(Dir1.Path)
-                MkDir("Appoggio")
-                FileOpen(7, (Dir1.Path & "\Appoggio\OK.LOG"), OpenMode.Output)
+                MkDir("appoggio")
+                FileOpen(7, (Dir1.Path & "\appoggio\OK.LOG"), OpenMode.Output)
                 PrintLine(7, "Ok! Directory Creata, ora mettiamoci al lavoro ...")
                 FileClose(7)
             End If
-            DirOutPut = Dir1.Path & "\Appoggio"
+            DirOutPut = Dir1.Path & "\appoggio"
         End If
         daout = ""
         For I = 0 To File1.Items.Count - 1

@@ -7,7 +7,7 @@ Public Class DocumentationTest
         Dim form = StartInFolder()
         Pick(form, "Shop.vbp")
         Answering(DialogResult.No, Sub() form.mnuHTML.PerformClick())
-        Return Path.Combine(Folder, "Appoggio")
+        Return Path.Combine(Folder, "appoggio")
     End Function
 
     <Fact>
@@ -66,6 +66,19 @@ Public Class DocumentationTest
         Assert.Contains("procedura non sono stati rilevati", page)
     End Sub
 
+    <Fact>
+    Public Sub Output_GoesIntoTheAppoggioFolderTheLogsAlreadyUse()
+        Write(Path.Combine("appoggio", "page.log"), "line 3: unclosed tag")
+        Write("Main.frm", "Attribute VB_Name = ""Main""")
+
+        Dim output = Document("Main.frm")
+
+        Assert.Equal({output}, Directory.GetDirectories(Folder))
+        For Each name In {"page.log", "Main.Html", "Indice.Html", "p2.gif", "lorrovia.gif", "BLULETHR.GIF", "home.GIF"}
+            Assert.True(File.Exists(Path.Combine(output, name)), name)
+        Next
+    End Sub
+
     <Theory>
     <InlineData(1, "1,0")>
     <InlineData(2, "1,1,0")>
@@ -80,6 +93,6 @@ Public Class DocumentationTest
 
         Dim columns = index.Where(Function(line) line.Contains("<td valign=""top"" width=""30%"">"))
         Assert.Equal(linksPerColumn, String.Join(",", columns.Select(Function(line) (line.Length - line.Replace("<a href=", "").Length) \ 8)))
-        Assert.Contains("<a href=""" & Folder & "\Appoggio\Form1.Html"">Form1.frm<br>", columns.First())
+        Assert.Contains("<a href=""" & Folder & "\appoggio\Form1.Html"">Form1.frm<br>", columns.First())
     End Sub
 End Class

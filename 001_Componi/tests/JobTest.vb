@@ -146,7 +146,7 @@ Public Class JobTest
 
         Dim boxes = Answering(DialogResult.No, Sub() form.mnuHTML.PerformClick())
 
-        Dim output = Path.Combine(Folder, "Appoggio")
+        Dim output = Path.Combine(Folder, "appoggio")
         Assert.Equal({"Documentazione HTML riuscita." & vbCr & "Vuoi visualizzare l'indice?"}, boxes)
         Dim page = File.ReadAllText(Path.Combine(output, "Main.Html"))
         Assert.Contains(" mnufile", page)
