@@ -7,6 +7,7 @@ Partial Friend Class SnapOK
     ''' the index page in that folder.
     ''' </summary>
     Private Sub mnuHTML_Click_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHTML.Click
+        On Error GoTo MenuErr
         Dim Appoggio As String
         Dim Indice As Integer
         Dim Sql As Object
@@ -38,19 +39,22 @@ Partial Friend Class SnapOK
                 txS = txS + 1
             End If
         Next
-        ' With no selection DirOutPut stays "", and CreaIndice still receives it.
+        ' With no selection there is nothing to document, and nothing is written.
         If txS > 0 Then
-            ' Dir with a wildcard returns "" both when the folder is missing and when it is empty.
-            ' OK.LOG is written so later runs find a file and skip MkDir.
+            ' Dir with a wildcard returns "" both when the folder is missing and when it is empty,
+            ' so MkDir runs only when the folder itself is missing. OK.LOG is written so later runs
+            ' find a file.
             If Dir(Dir1.Path & "\appoggio\*.*") = "" Then
                 ' MkDir takes a relative name, so the current directory must be Dir1.Path first.
                 ChDir(Dir1.Path)
-                MkDir("appoggio")
+                If Dir(Dir1.Path & "\appoggio", vbDirectory) = "" Then MkDir("appoggio")
                 FileOpen(7, (Dir1.Path & "\appoggio\OK.LOG"), OpenMode.Output)
                 PrintLine(7, "Ok! Directory Creata, ora mettiamoci al lavoro ...")
                 FileClose(7)
             End If
             DirOutPut = Dir1.Path & "\appoggio"
+        Else
+            Exit Sub
         End If
         daout = ""
         For I = 0 To File1.Items.Count - 1
@@ -128,14 +132,13 @@ Partial Friend Class SnapOK
                     PrintLine(2, "  <B><FONT FACE=" & Chr(34) & "Arial" & Chr(34) & " SIZE=2><P>Grandezza form</B></FONT></TD>")
                     PrintLine(2, "  </TR>")
 
-                    ' FileDateTime and FileLen get the bare file name and resolve it against the
-                    ' current directory, not against Dir1.Path.
-                    Stringa = FileDateTime(File1.Items.Item(I))
+                    ' FileDateTime and FileLen get the file in Dir1.Path, whatever the current directory.
+                    Stringa = FileDateTime(Sorgente)
                     ' Only the text before the first space of the date-time string is kept as the
-                    ' date.
-                    G = InStr(1, Stringa, " ")
+                    ' date. At midnight the string has no time part, and the added space ends the date.
+                    G = InStr(1, Stringa & " ", " ")
                     Mdata = Mid(Stringa, 1, G - 1)
-                    MySize = FileLen(File1.Items.Item(I))
+                    MySize = FileLen(Sorgente)
 
                     PrintLine(2, "  <TR>" & "<TD WIDTH=" & Chr(34) & "33%" & Chr(34) & " VALIGN=" & Chr(34) & "TOP" & Chr(34) & ">")
                     PrintLine(2, "  <B><FONT FACE=" & Chr(34) & "Arial" & Chr(34) & "><P>&nbsp;" & File1.Items.Item(I) & "</B></FONT></TD>")
@@ -400,12 +403,12 @@ Partial Friend Class SnapOK
                                 PrintLine(2, Space(10) & "'" & Testoline)
 
                             Loop
-                        End If
 
-                        PrintLine(2, "</strong></big></td>")
-                        PrintLine(2, "  </tr>")
-                        PrintLine(2, "</table>")
-                        PrintLine(2, "</center></div>")
+                            PrintLine(2, "</strong></big></td>")
+                            PrintLine(2, "  </tr>")
+                            PrintLine(2, "</table>")
+                            PrintLine(2, "</center></div>")
+                        End If
 
                     End If
                     PrintLine(2, "<p align=" & Chr(34) & "center" & Chr(34) & "><br><br> <strong>Rilettura del  " & Today & "... </strong> </p>")

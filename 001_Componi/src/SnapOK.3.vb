@@ -80,6 +80,7 @@ Partial Friend Class SnapOK
     Private Sub File1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles File1.DoubleClick
         Dim PuntoLog As Long
         Dim VeroFalso As Boolean = False
+        Dim Trovato As Boolean = False
         ' The bar counts every listed page, selected or not, so it advances once per item.
         Me.ProgressBar1.Max = Me.File1.Items.Count
         Me.ProgressBar1.Visible = True
@@ -127,14 +128,14 @@ Partial Friend Class SnapOK
                         VeroFalso = True
                     End If
                 End If
+                If VeroFalso Then Trovato = True
             End If
         Next
-        ' VeroFalso is reset for each selected page, so this warning reflects only the last one
-        ' checked, and it also appears when nothing is selected.
-        If VeroFalso = False Then
+        ' The warning comes when no selected page had a log, and also when nothing is selected.
+        If Trovato = False Then
             MsgBox("Dal menu UTILITY seleziona il primo o secondo menu" & vbCrLf & " per creare prima il file", vbCritical, "File non generato ancora ...")
         End If
-        Me.ProgressBar1.Visible = True
+        Me.ProgressBar1.Visible = False
         Me.ProgressBar1.Value = 0
     End Sub
 End Class

@@ -29,13 +29,16 @@ Partial Class SnapOK
 			' carries over between files.
 			Tabulazione = 5 : coutr1 = 0 : OkTab = False : n = 0
 			If File1.GetSelected(CInt(Countr)) Then
-				Me.Text = Dir1.Path & "\" & File1Leggi.Items(File1Leggi.SelectedIndex) & " ....in lavorazione "
+				Me.Text = Dir1.Path & "\" & File1.Items(CInt(Countr)) & " ....in lavorazione "
 				
 				'Apertura dei file.
-				FileOpen(1, Dir1.Path & "\" & File1Leggi.Items(File1Leggi.SelectedIndex), OpenMode.Input)
+				FileOpen(1, Dir1.Path & "\" & File1.Items(CInt(Countr)), OpenMode.Input)
+				' An input that could not be opened leaves number 1 free; its message was shown, and the
+				' file is skipped, with no output written.
+				If FreeFile() = 1 Then Continue For
 				' The output name appends to the full file name, so "page.asp" becomes
 				' "page.aspNEW.txt" in the same folder.
-				FileOpen(2, Dir1.Path & "\" & File1Leggi.Items(File1Leggi.SelectedIndex) & "NEW.txt", OpenMode.Output)
+				FileOpen(2, Dir1.Path & "\" & File1.Items(CInt(Countr)) & "NEW.txt", OpenMode.Output)
 				
 				Do Until EOF(1) ' Legge il file di origine.
 					Do
@@ -89,7 +92,7 @@ Partial Class SnapOK
 							
 							Continue Do
 						End If
-						If Mid(Trim(Stringa), 1, 3) = "<!--" Then
+						If Mid(Trim(Stringa), 1, 4) = "<!--" Then
 							If TestNumeri.Checked = False Then
 								PrintLine(2, Space(Val(TextBox3.Text)) & Stringa)
 							Else
@@ -189,7 +192,7 @@ Partial Class SnapOK
 						End If
 						
 						
-						If Mid(LCase(Stringa), 1, 4) = "<!--" Or Mid(LCase(Stringa), 1, 4) = "-->" Then
+						If Mid(LCase(Stringa), 1, 4) = "<!--" Or Mid(LCase(Stringa), 1, 3) = "-->" Then
 							If TestNumeri.Checked = False Then
 								PrintLine(2, Space(Val(TextBox12.Text)) & Stringa)
 							Else
@@ -273,7 +276,7 @@ Finito: ' Chiude e salva il file di testo.
 				FileClose(2)
 				FileClose(1)
 				FileClose(3)
-				Shell("Notepad.exe " & Dir1.Path & "\" & File1Leggi.Items(File1Leggi.SelectedIndex) & "NEW.txt", AppWinStyle.NormalFocus)
+				Shell("Notepad.exe " & Dir1.Path & "\" & File1.Items(CInt(Countr)) & "NEW.txt", AppWinStyle.NormalFocus)
 			End If
 		Next Countr
 		

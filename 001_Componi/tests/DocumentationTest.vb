@@ -66,17 +66,57 @@ Public Class DocumentationTest
         Assert.Contains("procedura non sono stati rilevati", page)
     End Sub
 
-    <Fact>
-    Public Sub Output_GoesIntoTheAppoggioFolderTheLogsAlreadyUse()
-        Write(Path.Combine("appoggio", "page.log"), "line 3: unclosed tag")
+    <Theory>
+    <InlineData("page.log")>
+    <InlineData(Nothing)>
+    Public Sub Output_GoesIntoTheAppoggioFolderTheLogsAlreadyUse(ByVal log As String)
+        Directory.CreateDirectory(Path.Combine(Folder, "appoggio"))
+        If log IsNot Nothing Then Write(Path.Combine("appoggio", log), "line 3: unclosed tag")
         Write("Main.frm", "Attribute VB_Name = ""Main""")
 
         Dim output = Document("Main.frm")
 
         Assert.Equal({output}, Directory.GetDirectories(Folder))
-        For Each name In {"page.log", "Main.Html", "Indice.Html", "p2.gif", "lorrovia.gif", "BLULETHR.GIF", "home.GIF"}
+        For Each name In {"Main.Html", "Indice.Html", "p2.gif", "lorrovia.gif", "BLULETHR.GIF", "home.GIF"}
             Assert.True(File.Exists(Path.Combine(output, name)), name)
         Next
+    End Sub
+
+    <Fact>
+    Public Sub Page_GivesTheSizeOfTheFileInTheDocumentedFolder()
+        Write(Path.Combine("appoggio", "page.log"), "line 3: unclosed tag")
+        Write("Main.frm", "Attribute VB_Name = ""Main""")
+        Write("Shop.vbp", "Form=Main.frm")
+        Dim form = StartInFolder()
+        Pick(form, "Shop.vbp")
+        ChDir(ProgramFolder)
+
+        Answering(DialogResult.No, Sub() form.mnuHTML.PerformClick())
+
+        Dim page = File.ReadAllText(Path.Combine(Folder, "appoggio", "Main.Html"))
+        Assert.Contains("<P>" & New FileInfo(Path.Combine(Folder, "Main.frm")).Length & "</B>", page)
+    End Sub
+
+    <Fact>
+    Public Sub AFailedFile_LeavesNothingOpenForTheNextRun()
+        Write("Cut.frm", "Begin VB.Form Cut", "   Begin VB.Menu mnuFile")
+        Write("Main.frm", "Attribute VB_Name = ""Main""")
+        Document("Cut.frm")
+
+        Dim page = File.ReadAllText(Path.Combine(Document("Main.frm"), "Main.Html"))
+
+        Assert.Contains("</html>", page)
+    End Sub
+
+    <Fact>
+    Public Sub NoFileSelected_WritesNothing()
+        Dim form = StartInFolder()
+
+        Assert.Empty(Answering(DialogResult.No, Sub() form.mnuHTML.PerformClick()))
+
+        Assert.Empty(Directory.GetFileSystemEntries(Folder))
+        Assert.False(File.Exists(Path.Combine(Path.GetPathRoot(Folder), "p2.gif")))
+        Assert.False(File.Exists(Path.Combine(Path.GetPathRoot(Folder), "Indice.Html")))
     End Sub
 
     <Theory>

@@ -54,6 +54,7 @@ Public MustInherit Class FormTest
                                            Dim text = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                            If text IsNot Nothing AndAlso box.Visible Then
                                                texts.Add(CStr(text.GetValue(box)))
+                                               If texts.Count > 50 Then Environment.FailFast("Message boxes without end: " & texts(0))
                                                box.DialogResult = answer
                                            End If
                                        Next

@@ -39,4 +39,29 @@ Public Class IndentTest
 
         Assert.Equal(expected, String.Join("|", written.Select(Function(line) line.Trim())))
     End Sub
+
+    <Fact>
+    Public Sub EachSelectedFile_IsIndentedIntoItsOwnOutput()
+        Write("a.asp", "<p>")
+        Write("b.asp", "<td>")
+        Dim form = StartOnFolder()
+        Pick(form, "a.asp")
+        Pick(form, "b.asp")
+
+        Assert.Empty(Answering(DialogResult.OK, Sub() form.Button2.PerformClick()))
+
+        Assert.Equal({Space(15) & "<p>"}, File.ReadAllLines(Path.Combine(Folder, "a.aspNEW.txt")))
+        Assert.Equal({Space(16) & "<td>"}, File.ReadAllLines(Path.Combine(Folder, "b.aspNEW.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub AFileThatCannotBeOpened_IsToldOnceAndSkipped()
+        Write("Shop.vbp", "Form=Main.frm")
+        Dim form = StartInFolder()
+        Pick(form, "Shop.vbp")
+
+        Assert.Single(Answering(DialogResult.OK, Sub() form.Button2.PerformClick()))
+
+        Assert.False(File.Exists(Path.Combine(Folder, "Main.frmNEW.txt")))
+    End Sub
 End Class
