@@ -6,23 +6,26 @@ Partial Friend Class SnapOK
     ''' Writes one HTML page per selected file into the appoggio subfolder of Dir1.Path, then builds
     ''' the index page in that folder.
     ''' </summary>
-    Private Sub mnuHTML_Click_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHTML.Click
+    Private Sub mnuHTML_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHTML.Click
         On Error GoTo MenuErr
         Dim Appoggio As String
         Dim Indice As Integer
-        Dim Sql As Object
+        Dim NomeMenu As Object
         Dim DirOutPut As String = ""
         Dim TrovatoMenu As Boolean
-        Dim MaxLine As Object
+        Dim Sezione As Object
         Dim NrTestoline As Object
         Dim FirstCappelOk As Boolean
         Dim Etichetta As String
-        Dim CompForm As Object
+        Dim TextLine As String
+        Dim PosSpazio As Integer
+        Dim Mdata As String
+        Dim MySize As Long
+        Dim CompDao As Object
         Dim CompAdo As Boolean
-        Dim CoorOk As Object
+        Dim MenuRilevato As Object
         Dim Testoline As Object
         Dim FirstProc As Object
-        Dim Myform As Object
         Dim NomeAdo As String
         Dim OleDbString As String
         Dim RecordSource As String
@@ -32,15 +35,14 @@ Partial Friend Class SnapOK
         OleDbString = ""
         NomeAdo = ""
         RecordSource = ""
-        Dim txS As Integer
-        Dim daout As String
+        Dim NrSelezionati As Integer
         For I = 0 To File1.Items.Count - 1
             If File1.GetSelected(I) = True Then
-                txS = txS + 1
+                NrSelezionati = NrSelezionati + 1
             End If
         Next
         ' With no selection there is nothing to document, and nothing is written.
-        If txS > 0 Then
+        If NrSelezionati > 0 Then
             ' Dir with a wildcard returns "" both when the folder is missing and when it is empty,
             ' so MkDir runs only when the folder itself is missing. OK.LOG is written so later runs
             ' find a file.
@@ -48,7 +50,7 @@ Partial Friend Class SnapOK
                 ' MkDir takes a relative name, so the current directory must be Dir1.Path first.
                 ChDir(Dir1.Path)
                 If Dir(Dir1.Path & "\appoggio", vbDirectory) = "" Then MkDir("appoggio")
-                FileOpen(7, (Dir1.Path & "\appoggio\OK.LOG"), OpenMode.Output)
+                FileOpen(7, Dir1.Path & "\appoggio\OK.LOG", OpenMode.Output)
                 PrintLine(7, "Ok! Directory Creata, ora mettiamoci al lavoro ...")
                 FileClose(7)
             End If
@@ -56,15 +58,11 @@ Partial Friend Class SnapOK
         Else
             Exit Sub
         End If
-        daout = ""
         For I = 0 To File1.Items.Count - 1
             If File1.GetSelected(I) = True Then
-                CoorOk = False
-                CompForm = False
+                MenuRilevato = False
+                CompDao = False
                 CompAdo = False
-                Myform = 0
-                SRiga = Space(5)
-                Vettore = Space(5)
                 NrTestoline = 0
                 Criterio = "00"
                 ' A drive root such as "C:\" already ends in a backslash. The last 4 characters,
@@ -78,14 +76,14 @@ Partial Friend Class SnapOK
                     Kill(Destinazione)
                 End If
                 Sorgente = Dir1.Path & "\" & File1.Items.Item(I)
-                Label2.Text = Sorgente & "  " & I & "/" & txS
+                Label2.Text = Sorgente & "  " & I & "/" & NrSelezionati
                 Label2.Refresh()
                 FirstProc = False
                 TrovatoMenu = False
                 If Dir(Sorgente) <> "" Then
                     FileOpen(1, Sorgente, OpenMode.Input)
                     Appoggio = ""
-                    MaxLine = 0
+                    Sezione = 0
                     ' The first pass counts lines for the progress bar. For every non-comment line
                     ' containing ".Show" it collects the uppercased text before it. "Form2.Show 1"
                     ' adds "    FORM2<br>" followed by vbCr. Empty prefixes, "ME" and
@@ -136,8 +134,8 @@ Partial Friend Class SnapOK
                     Stringa = FileDateTime(Sorgente)
                     ' Only the text before the first space of the date-time string is kept as the
                     ' date. At midnight the string has no time part, and the added space ends the date.
-                    G = InStr(1, Stringa & " ", " ")
-                    Mdata = Mid(Stringa, 1, G - 1)
+                    PosSpazio = InStr(1, Stringa & " ", " ")
+                    Mdata = Mid(Stringa, 1, PosSpazio - 1)
                     MySize = FileLen(Sorgente)
 
                     PrintLine(2, "  <TR>" & "<TD WIDTH=" & Chr(34) & "33%" & Chr(34) & " VALIGN=" & Chr(34) & "TOP" & Chr(34) & ">")
@@ -149,26 +147,25 @@ Partial Friend Class SnapOK
                     PrintLine(2, "  </TR>")
                     PrintLine(2, "  </TABLE>")
 
-                    ' MaxLine tracks the section being read. It is 5 while in the form description
-                    ' before the code and 7 once the code starts. Menus and data controls are
+                    ' Sezione is the section being read: 5 while in the form description before the
+                    ' code and 7 once the code starts. Menus and data controls are
                     ' looked for only at 5 or below, procedures only at 7.
-                    MaxLine = 5
+                    Sezione = 5
                     FirstCappelOk = False
                     Do While Not EOF(1)
 
-                        Myform = Myform + 1
                         Progress.Value = Progress.Value + 1
                         TextLine = LineInput(1)
 
                         ' Any line starting with "option" jumps straight to the code section,
                         ' before the header checks below run, so the Option line itself already
                         ' counts as code.
-                        If LCase(Mid(Trim(TextLine), 1, 6)) = "option" And MaxLine < 7 Then
-                            MaxLine = 7
+                        If LCase(Mid(Trim(TextLine), 1, 6)) = "option" And Sezione < 7 Then
+                            Sezione = 7
                         End If
 
 
-                        If MaxLine <= 5 Then
+                        If Sezione <= 5 Then
                             Indice = InStr(1, TextLine, "Begin VB.Menu")
                             If Indice > 0 Then
 
@@ -181,11 +178,11 @@ Partial Friend Class SnapOK
                                     PrintLine(2, "        <br>")
                                 End If
 
-                                CoorOk = True
+                                MenuRilevato = True
 
                                 ' 13 is the length of "Begin VB.Menu". The rest keeps its leading
                                 ' space, so "Begin VB.Menu mnuFile" gives " mnufile".
-                                Sql = LCase(Mid(TextLine, Indice + 13, Len(TextLine)))
+                                NomeMenu = LCase(Mid(TextLine, Indice + 13, Len(TextLine)))
 
                                 ' The line after "Begin VB.Menu" is read here and taken as the
                                 ' Caption, so the Caption must be the menu's first property. This
@@ -199,7 +196,7 @@ Partial Friend Class SnapOK
                                 PrintLine(2, "    <table border=" & Chr(34) & "0" & Chr(34) & " width=" & Chr(34) & "58%" & Chr(34) & ">")
                                 PrintLine(2, "      <tr>")
 
-                                PrintLine(2, "        <td width=" & Chr(34) & "50%" & Chr(34) & "><big><font face=" & Chr(34) & "Arial" & Chr(34) & ">" & Sql & "</font></big></td>")
+                                PrintLine(2, "        <td width=" & Chr(34) & "50%" & Chr(34) & "><big><font face=" & Chr(34) & "Arial" & Chr(34) & ">" & NomeMenu & "</font></big></td>")
                                 PrintLine(2, "        <td width=" & Chr(34) & "50%" & Chr(34) & "><big><font face=" & Chr(34) & "Arial" & Chr(34) & ">" & Etichetta & "</font></big></td>")
 
                                 PrintLine(2, "      </tr>")
@@ -211,8 +208,8 @@ Partial Friend Class SnapOK
                             If Mid(Trim(TextLine), 1, 13) = "Begin VB.Data" Then
                                 NomeData = Mid(Trim(TextLine), 14, Len(TextLine))
 
-                                If CompForm = False Then
-                                    CompForm = True
+                                If CompDao = False Then
+                                    CompDao = True
                                     PrintLine(2, "        <br>")
                                     PrintLine(2, "        <HR>")
                                     PrintLine(2, "      <b><font size=" & Chr(34) & "3" & Chr(34) & ">&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;DATABASE DAO</font><br>")
@@ -296,30 +293,27 @@ Partial Friend Class SnapOK
                             End If
 
                             ' Attribute lines are matched untrimmed, so only unindented ones
-                            ' count. At 5 the first one lifts MaxLine to 6, and the check below
+                            ' count. At 5 the first one lifts Sezione to 6, and the check below
                             ' turns 6 into 7 on the same line.
                             If Mid(TextLine, 1, 9) = "Attribute" Then
-                                MaxLine = MaxLine + 1
-                                Myform = 0
+                                Sezione = Sezione + 1
 
                             Else
-                                If MaxLine = 5 And Mid(Trim(TextLine), 1, 15) = "Option Explicit" Then
-                                    MaxLine = MaxLine + 1
-                                    Myform = 1
+                                If Sezione = 5 And Mid(Trim(TextLine), 1, 15) = "Option Explicit" Then
+                                    Sezione = Sezione + 1
 
                                 End If
                             End If
 
-                            If MaxLine = 6 Then
-                                MaxLine = 7
-                                Myform = 1
+                            If Sezione = 6 Then
+                                Sezione = 7
                             End If
                         End If
 
                         ' The section heading is printed once per file, at the first code line.
                         ' Only declarations starting with Private or Public are listed. Other
                         ' forms of Sub, Function and Type are not matched.
-                        If MaxLine = 7 And LCase(Mid(TextLine, 1, 12)) <> "attribute vb" Then
+                        If Sezione = 7 And LCase(Mid(TextLine, 1, 12)) <> "attribute vb" Then
                             If FirstCappelOk = False Then
                                 FirstCappelOk = True
                                 PrintLine(2, "        <br>")
@@ -342,7 +336,6 @@ Partial Friend Class SnapOK
                                     ' codes after "00". A Sub followed by a Function gives
                                     ' "000102".
                                     Criterio = Criterio & "01"
-                                    Vettore = Space(5)
                                     PrintLine(2, " <table border=" & Chr(34) & "0" & Chr(34) & " width=" & Chr(34) & "100%" & Chr(34) & ">")
                                     PrintLine(2, "      <tr>")
                                     PrintLine(2, "        <td width=" & Chr(34) & "100%" & Chr(34) & "><strong> " & TextLine & "</strong></td>")
@@ -351,7 +344,6 @@ Partial Friend Class SnapOK
                                 Else
                                     If LCase(Mid(TextLine, 1, 16)) = "private function" Or LCase(Mid(TextLine, 1, 15)) = "public function" Then
                                         Criterio = Criterio & "02"
-                                        Vettore = Space(5)
                                         PrintLine(2, "  <table border=" & Chr(34) & "0" & Chr(34) & " width=" & Chr(34) & "100%" & Chr(34) & ">")
                                         PrintLine(2, "      <tr>")
                                         PrintLine(2, "        <td width=" & Chr(34) & "100%" & Chr(34) & "><strong> " & TextLine & "</strong></td>")
@@ -365,7 +357,7 @@ Partial Friend Class SnapOK
                     Loop
 
 
-                    If CoorOk = False Then
+                    If MenuRilevato = False Then
                         PrintLine(2, "  <tr>")
                         PrintLine(2, "    <td width=" & Chr(34) & "100%" & Chr(34) & "><p align=" & Chr(34) & "center" & Chr(34) & "><big><strong>nella presente&nbsp; procedura non sono stati rilevati menù</strong></big></td>")
                         PrintLine(2, "  </tr>")

@@ -57,11 +57,6 @@ Partial Class SnapOK
     Friend WithEvents Image1 As System.Windows.Forms.PictureBox
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents Progress As AxComctlLib.AxProgressBar
-    Private SRiga As String
-    Private TextLine As String
-    Private G As Integer
-    Private Mdata As String
-    Private MySize As Long
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container

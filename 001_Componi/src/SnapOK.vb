@@ -13,7 +13,6 @@ Partial Friend Class SnapOK
 	Private MyDirPath As String
 	Private Sorgente As Object
 	Private Destinazione As String
-	Private Vettore As Object
 	Private Criterio As Object
 	Private MiaDir As String
 	Private I As Object
