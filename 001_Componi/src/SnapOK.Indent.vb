@@ -1,4 +1,3 @@
-Imports VB = Microsoft.VisualBasic
 Partial Class SnapOK
 	Inherits System.Windows.Forms.Form
 	
@@ -7,14 +6,9 @@ Partial Class SnapOK
 		' line or file does not stop the loop.
 		On Error GoTo Errore
 		
-		Dim Countr As Long
-		Dim coutr1 As Long
-		Dim Tabulazione As Long
-		Dim DocFine As Long
-		Dim rik As Long
-		Dim OkTab As Boolean
-		Dim n As Long
-		Dim spa As Long
+		Dim Countr As Integer
+		Dim FineTag As Long
+		Dim UltimoRientro As Long
 		
 		Progress.Visible = True
 		Progress.Value = 0
@@ -25,25 +19,24 @@ Partial Class SnapOK
 		For Countr = 0 To File1.Items.Count - 1
 			Application.DoEvents()
 			Progress.Value = Progress.Value + 1
-			' These reset for each file, so n, the indent of the last classified line, never
+			' UltimoRientro, the indent of the last classified line, resets for each file and never
 			' carries over between files.
-			Tabulazione = 5 : coutr1 = 0 : OkTab = False : n = 0
-			If File1.GetSelected(CInt(Countr)) Then
-				Me.Text = Dir1.Path & "\" & File1.Items(CInt(Countr)) & " ....in lavorazione "
+			UltimoRientro = 0
+			If File1.GetSelected(Countr) Then
+				Me.Text = Dir1.Path & "\" & File1.Items(Countr) & " ....in lavorazione "
 				
 				'Apertura dei file.
-				FileOpen(1, Dir1.Path & "\" & File1.Items(CInt(Countr)), OpenMode.Input)
+				FileOpen(1, Dir1.Path & "\" & File1.Items(Countr), OpenMode.Input)
 				' An input that could not be opened leaves number 1 free; its message was shown, and the
 				' file is skipped, with no output written.
 				If FreeFile() = 1 Then Continue For
 				' The output name appends to the full file name, so "page.asp" becomes
 				' "page.aspNEW.txt" in the same folder.
-				FileOpen(2, Dir1.Path & "\" & File1.Items(CInt(Countr)) & "NEW.txt", OpenMode.Output)
+				FileOpen(2, Dir1.Path & "\" & File1.Items(Countr) & "NEW.txt", OpenMode.Output)
 				
 				Do Until EOF(1) ' Legge il file di origine.
 					Do
 						Application.DoEvents()
-						coutr1 = coutr1 + 1
 						
 						If Not EOF(1) Then
 							Stringa = LineInput(1) ' Inserisce una riga dal file
@@ -64,14 +57,14 @@ Partial Class SnapOK
 							Else
 								PrintLine(2, Space(Val(TextBox1.Text)) & Stringa & "================>>>>>> (1)   <%")
 							End If
-							n = Val(TextBox1.Text)
+							UltimoRientro = Val(TextBox1.Text)
 							' Every script marker line is followed by an empty line in the output.
 							PrintLine(2, "")
 							
 							Continue Do
 						End If
 						
-						' Blank lines leave n unchanged and are written only when CheckBox1 is
+						' Blank lines leave UltimoRientro unchanged and are written only when CheckBox1 is
 						' checked.
 						If Len(Trim(Stringa)) = 0 Then
 							If CheckBox1.Checked = True Then
@@ -86,7 +79,7 @@ Partial Class SnapOK
 							Else
 								PrintLine(2, Space(Val(TextBox2.Text)) & Stringa & "================>>>>>> (2)  '   virgoletta)")
 							End If
-							n = Val(TextBox2.Text)
+							UltimoRientro = Val(TextBox2.Text)
 							
 							
 							
@@ -98,7 +91,7 @@ Partial Class SnapOK
 							Else
 								PrintLine(2, Space(Val(TextBox3.Text)) & Stringa & "================>>>>>> (3)   <!--")
 							End If
-							n = Val(TextBox3.Text)
+							UltimoRientro = Val(TextBox3.Text)
 							
 							Continue Do
 						End If
@@ -108,7 +101,7 @@ Partial Class SnapOK
 							Else
 								PrintLine(2, Space(Val(TextBox4.Text)) & Stringa & "================>>>>>> (4)     //")
 							End If
-							n = Val(TextBox4.Text)
+							UltimoRientro = Val(TextBox4.Text)
 							Continue Do
 						End If
 						
@@ -119,7 +112,7 @@ Partial Class SnapOK
 							Else
 								PrintLine(2, Space(Val(TextBox5.Text)) & Stringa & "================>>>>>> (5)    /*   or */  ")
 							End If
-							n = Val(TextBox5.Text)
+							UltimoRientro = Val(TextBox5.Text)
 							Continue Do
 						End If
 						
@@ -130,7 +123,7 @@ Partial Class SnapOK
 							Else
 								PrintLine(2, Space(Val(TextBox6.Text)) & Stringa & "================>>>>>> (6)   end if ")
 							End If
-							n = Val(TextBox6.Text)
+							UltimoRientro = Val(TextBox6.Text)
 							Continue Do
 						End If
 						If Mid(LCase(Stringa), 1, 2) = "if" Then
@@ -139,7 +132,7 @@ Partial Class SnapOK
 							Else
 								PrintLine(2, Space(Val(TextBox7.Text)) & Stringa & "================>>>>>> (7)    if ")
 							End If
-							n = Val(TextBox7.Text)
+							UltimoRientro = Val(TextBox7.Text)
 							Continue Do
 						End If
 						
@@ -151,7 +144,7 @@ Partial Class SnapOK
 							Else
 								PrintLine(2, Space(Val(TextBox8.Text)) & Stringa & "================>>>>>> (8)    elseif")
 							End If
-							n = Val(TextBox8.Text)
+							UltimoRientro = Val(TextBox8.Text)
 							Continue Do
 						End If
 						If Mid(LCase(Stringa), 1, 4) = "else" Then
@@ -160,7 +153,7 @@ Partial Class SnapOK
 							Else
 								PrintLine(2, Space(Val(TextBox9.Text)) & Stringa & "================>>>>>> (9)    else")
 							End If
-							n = Val(TextBox9.Text)
+							UltimoRientro = Val(TextBox9.Text)
 							Continue Do
 						End If
 						
@@ -174,7 +167,7 @@ Partial Class SnapOK
 							Else
 								PrintLine(2, Space(Val(TextBox10.Text)) & Stringa & "================>>>>>> (10)     <tr  or </tr ")
 							End If
-							n = Val(TextBox10.Text)
+							UltimoRientro = Val(TextBox10.Text)
 							Continue Do
 						End If
 						
@@ -187,7 +180,7 @@ Partial Class SnapOK
 							Else
 								PrintLine(2, Space(Val(TextBox11.Text)) & Stringa & "================>>>>>> (11)    <td or </td  ")
 							End If
-							n = Val(TextBox11.Text)
+							UltimoRientro = Val(TextBox11.Text)
 							Continue Do
 						End If
 						
@@ -198,14 +191,14 @@ Partial Class SnapOK
 							Else
 								PrintLine(2, Space(Val(TextBox12.Text)) & Stringa & "================>>>>>> (12)    <!-  or -->  ")
 							End If
-							n = Val(TextBox12.Text)
+							UltimoRientro = Val(TextBox12.Text)
 							Continue Do
 						End If
 						
 						
 						' Trim strips only spaces, so a line starting with a tab fails the prefix
 						' tests above and is only cleaned here.
-						Stringa = Replace(Stringa, VB.vbTab, "")
+						Stringa = Replace(Stringa, vbTab, "")
 						' A closing tag or "%>" anywhere in the line wins over quotes and opening
 						' tags below.
 						I = InStr(Stringa, "</") ' Controllo tag di chiusura.
@@ -219,27 +212,27 @@ Partial Class SnapOK
 							Else
 								PrintLine(2, Space(Val(TextBox14.Text)) & Stringa & "================>>>>>> (14)    Chiusura TAG ")
 							End If
-							n = Val(TextBox14.Text)
+							UltimoRientro = Val(TextBox14.Text)
 							Continue Do
 						End If
 						
 						
-						I = InStr(Stringa, ChrW(&H22)) ' Controllo apicetni.
+						I = InStr(Stringa, Chr(34)) ' Controllo apicetni.
 						If I > 0 Then
 							If TestNumeri.Checked = False Then
 								PrintLine(2, Space(Val(TextBox13.Text)) & Stringa)
 							Else
 								PrintLine(2, Space(Val(TextBox13.Text)) & Stringa & "================>>>>>> (13)   Codice vb ")
 							End If
-							n = Val(TextBox13.Text)
+							UltimoRientro = Val(TextBox13.Text)
 							Continue Do
 						End If
 						
 						
 						I = InStr(Stringa, "<") ' Controllo tag di apertura.
 						If I > 0 Then
-							rik = InStr(Stringa, ">")
-							If rik > 0 Then
+							FineTag = InStr(Stringa, ">")
+							If FineTag > 0 Then
 								If TestNumeri.Checked = False Then
 									PrintLine(2, Space(Val(TextBox15.Text)) & Stringa)
 								Else
@@ -247,28 +240,28 @@ Partial Class SnapOK
 								End If
 							Else
 								' A "<" with no ">" on the same line leaves the inner loop and is
-								' printed at n + 5.
+								' printed at UltimoRientro + 5.
 								Exit Do
 							End If
 						Else : GoTo nullo
 						End If
-						' After an opening tag, n takes its indent and the next line is read.
-						n = Val(TextBox15.Text)
+						' After an opening tag, UltimoRientro takes its indent and the next line is read.
+						UltimoRientro = Val(TextBox15.Text)
 					Loop
 					If TestNumeri.Checked = False Then
 						' Unclassified lines indent five past the last kind; after an "if" set to
 						' 4, this gives 9 spaces.
-						PrintLine(2, Space(Val(n + 5)) & Stringa)
+						PrintLine(2, Space(UltimoRientro + 5) & Stringa)
 					Else
-						PrintLine(2, Space(Val(n + 5)) & Stringa & "================>>>>>> (16)    visual basic ")
+						PrintLine(2, Space(UltimoRientro + 5) & Stringa & "================>>>>>> (16)    visual basic ")
 					End If
 					Continue Do
-' Lines with no "<" at all arrive here and also use n + 5.
+' Lines with no "<" at all arrive here and also use UltimoRientro + 5.
 nullo:
 					If TestNumeri.Checked = False Then
-						PrintLine(2, Space(Val(n + 5)) & Stringa)
+						PrintLine(2, Space(UltimoRientro + 5) & Stringa)
 					Else
-						PrintLine(2, Space(n + 5) & Stringa & "================>>>>>> (17)    MyMax ")
+						PrintLine(2, Space(UltimoRientro + 5) & Stringa & "================>>>>>> (17)    MyMax ")
 					End If
 				Loop
 				
@@ -276,7 +269,7 @@ Finito: ' Chiude e salva il file di testo.
 				FileClose(2)
 				FileClose(1)
 				FileClose(3)
-				Shell("Notepad.exe " & Dir1.Path & "\" & File1.Items(CInt(Countr)) & "NEW.txt", AppWinStyle.NormalFocus)
+				Shell("Notepad.exe " & Dir1.Path & "\" & File1.Items(Countr) & "NEW.txt", AppWinStyle.NormalFocus)
 			End If
 		Next Countr
 		
