@@ -91,7 +91,7 @@ Partial Friend Class SnapOK
     End Sub
 
 
-    Private Sub Button6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SalvaDefault(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Output mode replaces any existing Default.ini. Line n holds TextBox n, so the order of
         ' these writes is the file format.
         FileOpen(10, My.Application.Info.DirectoryPath & "\Default.ini", OpenMode.Output)
@@ -118,7 +118,7 @@ Partial Friend Class SnapOK
         FileClose(10)
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Writes the same file in the same format as Button6_Click_1, so keep both in step.
+        ' Writes the same file in the same format as SalvaDefault, so keep both in step.
         FileOpen(10, My.Application.Info.DirectoryPath & "\Default.ini", OpenMode.Output)
         PrintLine(10, Val(TextBox1.Text))
         PrintLine(10, Val(TextBox2.Text))

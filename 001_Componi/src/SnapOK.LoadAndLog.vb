@@ -21,7 +21,6 @@ Partial Friend Class SnapOK
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
 
     Dim Stringa
-    Dim L
 
     Private Sub SnapOK_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.MyDirPath = My.Application.Info.DirectoryPath
@@ -39,7 +38,7 @@ Partial Friend Class SnapOK
             Const filenum As Short = 1
             FileOpen(filenum, Me.MyDirPath & "\INI\Defaultdir.INI", OpenMode.Input)
             Me.Stringa = LineInput(filenum)
-            FileClose(1)
+            FileClose(filenum)
             ' The saved folder is applied only if it still exists, so a deleted folder leaves the
             ' lists at their default path.
             If Dir$(Me.Stringa, vbDirectory) <> "" Then
@@ -73,13 +72,13 @@ Partial Friend Class SnapOK
             TextBox15.Text = LineInput(filenum)
             TextBox16.Text = LineInput(filenum)
             TextBox17.Text = LineInput(filenum)
-            FileClose(10)
+            FileClose(filenum)
         End If
     End Sub
 
     Private Sub File1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles File1.DoubleClick
         Dim PuntoLog As Long
-        Dim VeroFalso As Boolean = False
+        Dim LogTrovato As Boolean = False
         Dim Trovato As Boolean = False
         ' The bar counts every listed page, selected or not, so it advances once per item.
         Me.ProgressBar1.Max = Me.File1.Items.Count
@@ -96,7 +95,7 @@ Partial Friend Class SnapOK
                 ' The first try drops the character before the dot, e.g. "index1.asp" gives
                 ' "index.log".
                 Me.Stringa = LCase(Mid(Me.File1.Items(Me.I), 1, PuntoLog - 2)) & ".log"
-                VeroFalso = False
+                LogTrovato = False
                 If Dir$(Me.Dir1.Path & "\appoggio\" & Me.Stringa, FileAttribute.Normal) <> "" Then
                     If FileLen(Me.Dir1.Path & "\appoggio\" & Me.Stringa) > 0 Then
                         ' The path is quoted so folders containing spaces reach Notepad as one
@@ -105,7 +104,7 @@ Partial Friend Class SnapOK
                     Else
                         MsgBox("File vuoto", vbInformation)
                     End If
-                    VeroFalso = True
+                    LogTrovato = True
                 Else
                     PuntoLog = InStr(Me.File1.Items(Me.I), ".")
                     ' The fallback keeps the whole base name, e.g. "index1.asp" gives
@@ -117,18 +116,18 @@ Partial Friend Class SnapOK
                         Else
                             MsgBox("File vuoto", vbInformation)
                         End If
-                        VeroFalso = True
+                        LogTrovato = True
                     End If
                 End If
-                If VeroFalso = False Then
+                If LogTrovato = False Then
                     If Dir$(Me.Dir1.Path & "\appoggio\" & Me.Stringa, FileAttribute.Normal) <> "" Then
                         If FileLen(Me.Dir1.Path & "\appoggio\" & Me.Stringa) > 0 Then
                             Shell("Notepad.exe """ & Me.Dir1.Path & "\appoggio\" & Me.Stringa & """", vbNormalFocus)
                         End If
-                        VeroFalso = True
+                        LogTrovato = True
                     End If
                 End If
-                If VeroFalso Then Trovato = True
+                If LogTrovato Then Trovato = True
             End If
         Next
         ' The warning comes when no selected page had a log, and also when nothing is selected.

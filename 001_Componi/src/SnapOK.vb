@@ -16,7 +16,6 @@ Partial Friend Class SnapOK
 	Private Criterio As Object
 	Private MiaDir As String
 	Private I As Object
-	Private C As Integer
 	Private B As Object
 	Private Avvio As Boolean
 	Public Progetto As String
@@ -275,8 +274,6 @@ Errore:
 	
 	Private Function Togli(ByVal St As String) As String
 		
-		Dim M As Integer
-		M = 0
 		' Every "../" is removed, not just a leading one.
 		St = Replace(St, "../", "")
 		Togli = St
@@ -324,7 +321,7 @@ Errore:
 		
 	End Function
 	
-	Private Sub Dir1_Change1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Dir1.Change
+	Private Sub Dir1_Change(ByVal sender As Object, ByVal e As System.EventArgs) Handles Dir1.Change
 		On Error GoTo Errore
 		Destinazione = ""
 		Sorgente = ""
@@ -384,14 +381,12 @@ Errore:
 	
 	Private Sub File1Leggi_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles File1Leggi.Click
 		Dim Riga As String
-		Dim Pippo As String
 		Dim ver As Boolean
 		Dim ok As Boolean
 		Dim i As Integer
 		
 		
 		Riga = ""
-		Pippo = ""
 		For i = 0 To File1.Items.Count - 1
 			' A project already present in File1 only beeps, so its entries are not listed twice.
 			If File1Leggi.Items(File1Leggi.SelectedIndex) = File1.Items(i) Then
