@@ -51,7 +51,6 @@ namespace MSAdodcLib {
                 // control passed in and must assign one, which goes back to the control. With no
                 // handler, adStatus keeps the control's value.
                 h.Invoke(adReason, out adStatus, pRecordset);
-                return;
             }
         }
 
@@ -59,7 +58,6 @@ namespace MSAdodcLib {
             DAdodcEvents_MoveCompleteEventHandler h = m_MoveCompleteDelegate;
             if (h != null) {
                 h.Invoke(adReason, pError, out adStatus, pRecordset);
-                return;
             }
         }
 
@@ -69,7 +67,6 @@ namespace MSAdodcLib {
                 // Fields is passed by ref, so the handler sees the control's value and may replace
                 // it. adStatus is out and must be assigned by the handler.
                 h.Invoke(cFields, ref Fields, out adStatus, pRecordset);
-                return;
             }
         }
 
@@ -79,7 +76,6 @@ namespace MSAdodcLib {
                 // Fields is ref and adStatus is out, so the handler must assign a status. pError
                 // is passed through as received.
                 h.Invoke(cFields, ref Fields, pError, out adStatus, pRecordset);
-                return;
             }
         }
 
@@ -89,7 +85,6 @@ namespace MSAdodcLib {
                 // adStatus is out, so the handler must assign it. With no handler, the control's
                 // value is left as it was.
                 h.Invoke(adReason, cRecords, out adStatus, pRecordset);
-                return;
             }
         }
 
@@ -97,7 +92,6 @@ namespace MSAdodcLib {
             DAdodcEvents_RecordChangeCompleteEventHandler h = m_RecordChangeCompleteDelegate;
             if (h != null) {
                 h.Invoke(adReason, cRecords, pError, out adStatus, pRecordset);
-                return;
             }
         }
 
@@ -105,7 +99,6 @@ namespace MSAdodcLib {
             DAdodcEvents_WillChangeRecordsetEventHandler h = m_WillChangeRecordsetDelegate;
             if (h != null) {
                 h.Invoke(adReason, out adStatus, pRecordset);
-                return;
             }
         }
 
@@ -113,7 +106,6 @@ namespace MSAdodcLib {
             DAdodcEvents_RecordsetChangeCompleteEventHandler h = m_RecordsetChangeCompleteDelegate;
             if (h != null) {
                 h.Invoke(adReason, pError, out adStatus, pRecordset);
-                return;
             }
         }
 
@@ -123,7 +115,6 @@ namespace MSAdodcLib {
                 // fMoreData is ref, so the handler reads the control's flag and may change it
                 // before it goes back. adStatus is out.
                 h.Invoke(ref fMoreData, out adStatus, pRecordset);
-                return;
             }
         }
 
@@ -133,7 +124,6 @@ namespace MSAdodcLib {
                 // Description and fCancelDisplay are ref, so the handler can rewrite the message
                 // or set the flag, and both go back to the control.
                 h.Invoke(Number, ref Description, Scode, Source, HelpFile, HelpContext, ref fCancelDisplay);
-                return;
             }
         }
 
@@ -141,7 +131,6 @@ namespace MSAdodcLib {
             DAdodcEvents_MouseDownEventHandler h = m_MouseDownDelegate;
             if (h != null) {
                 h.Invoke(Button, Shift, X, Y);
-                return;
             }
         }
 
@@ -149,7 +138,6 @@ namespace MSAdodcLib {
             DAdodcEvents_MouseMoveEventHandler h = m_MouseMoveDelegate;
             if (h != null) {
                 h.Invoke(Button, Shift, X, Y);
-                return;
             }
         }
 
@@ -157,7 +145,6 @@ namespace MSAdodcLib {
             DAdodcEvents_MouseUpEventHandler h = m_MouseUpDelegate;
             if (h != null) {
                 h.Invoke(Button, Shift, X, Y);
-                return;
             }
         }
 
@@ -251,7 +238,6 @@ namespace MSAdodcLib {
              finally {
                 System.Threading.Monitor.Exit(this);
             }
-            return;
         }
 
         public void remove_WillMove(DAdodcEvents_WillMoveEventHandler handler) {
@@ -271,7 +257,7 @@ namespace MSAdodcLib {
                             // the same method on the same instance matches. A null handler never
                             // matches. Only the first matching sink is withdrawn, so a handler
                             // added twice needs two removals.
-                            if (sink.m_WillMoveDelegate != null && (sink.m_WillMoveDelegate.Equals(handler)) != default(bool)) {
+                            if (sink.m_WillMoveDelegate != null && sink.m_WillMoveDelegate.Equals(handler)) {
                                 m_aEventSinkHelpers.RemoveAt(index);
                                 // The cookie stored on the sink when it was advised is what
                                 // identifies it to the connection point here.
@@ -322,7 +308,6 @@ namespace MSAdodcLib {
              finally {
                 System.Threading.Monitor.Exit(this);
             }
-            return;
         }
 
         /// <summary>
@@ -338,7 +323,7 @@ namespace MSAdodcLib {
                     if (0 < count) {
                         while (true) {
                             DAdodcEvents_SinkHelper sink = (DAdodcEvents_SinkHelper)m_aEventSinkHelpers[index];
-                            if (sink.m_MoveCompleteDelegate != null && (sink.m_MoveCompleteDelegate.Equals(handler)) != default(bool)) {
+                            if (sink.m_MoveCompleteDelegate != null && sink.m_MoveCompleteDelegate.Equals(handler)) {
                                 m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                                 if (count > 1) {
@@ -382,7 +367,6 @@ namespace MSAdodcLib {
              finally {
                 System.Threading.Monitor.Exit(this);
             }
-            return;
         }
 
         /// <summary>
@@ -398,7 +382,7 @@ namespace MSAdodcLib {
                     if (0 < count) {
                         while (true) {
                             DAdodcEvents_SinkHelper sink = (DAdodcEvents_SinkHelper)m_aEventSinkHelpers[index];
-                            if (sink.m_WillChangeFieldDelegate != null && (sink.m_WillChangeFieldDelegate.Equals(handler)) != default(bool)) {
+                            if (sink.m_WillChangeFieldDelegate != null && sink.m_WillChangeFieldDelegate.Equals(handler)) {
                                 m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                                 if (count > 1) {
@@ -442,7 +426,6 @@ namespace MSAdodcLib {
              finally {
                 System.Threading.Monitor.Exit(this);
             }
-            return;
         }
 
         /// <summary>
@@ -458,7 +441,7 @@ namespace MSAdodcLib {
                     if (0 < count) {
                         while (true) {
                             DAdodcEvents_SinkHelper sink = (DAdodcEvents_SinkHelper)m_aEventSinkHelpers[index];
-                            if (sink.m_FieldChangeCompleteDelegate != null && (sink.m_FieldChangeCompleteDelegate.Equals(handler)) != default(bool)) {
+                            if (sink.m_FieldChangeCompleteDelegate != null && sink.m_FieldChangeCompleteDelegate.Equals(handler)) {
                                 m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                                 if (count > 1) {
@@ -502,7 +485,6 @@ namespace MSAdodcLib {
              finally {
                 System.Threading.Monitor.Exit(this);
             }
-            return;
         }
 
         /// <summary>
@@ -518,7 +500,7 @@ namespace MSAdodcLib {
                     if (0 < count) {
                         while (true) {
                             DAdodcEvents_SinkHelper sink = (DAdodcEvents_SinkHelper)m_aEventSinkHelpers[index];
-                            if (sink.m_WillChangeRecordDelegate != null && (sink.m_WillChangeRecordDelegate.Equals(handler)) != default(bool)) {
+                            if (sink.m_WillChangeRecordDelegate != null && sink.m_WillChangeRecordDelegate.Equals(handler)) {
                                 m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                                 if (count > 1) {
@@ -562,7 +544,6 @@ namespace MSAdodcLib {
              finally {
                 System.Threading.Monitor.Exit(this);
             }
-            return;
         }
 
         /// <summary>
@@ -578,7 +559,7 @@ namespace MSAdodcLib {
                     if (0 < count) {
                         while (true) {
                             DAdodcEvents_SinkHelper sink = (DAdodcEvents_SinkHelper)m_aEventSinkHelpers[index];
-                            if (sink.m_RecordChangeCompleteDelegate != null && (sink.m_RecordChangeCompleteDelegate.Equals(handler)) != default(bool)) {
+                            if (sink.m_RecordChangeCompleteDelegate != null && sink.m_RecordChangeCompleteDelegate.Equals(handler)) {
                                 m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                                 if (count > 1) {
@@ -622,7 +603,6 @@ namespace MSAdodcLib {
              finally {
                 System.Threading.Monitor.Exit(this);
             }
-            return;
         }
 
         /// <summary>
@@ -638,7 +618,7 @@ namespace MSAdodcLib {
                     if (0 < count) {
                         while (true) {
                             DAdodcEvents_SinkHelper sink = (DAdodcEvents_SinkHelper)m_aEventSinkHelpers[index];
-                            if (sink.m_WillChangeRecordsetDelegate != null && (sink.m_WillChangeRecordsetDelegate.Equals(handler)) != default(bool)) {
+                            if (sink.m_WillChangeRecordsetDelegate != null && sink.m_WillChangeRecordsetDelegate.Equals(handler)) {
                                 m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                                 if (count > 1) {
@@ -682,7 +662,6 @@ namespace MSAdodcLib {
              finally {
                 System.Threading.Monitor.Exit(this);
             }
-            return;
         }
 
         /// <summary>
@@ -698,7 +677,7 @@ namespace MSAdodcLib {
                     if (0 < count) {
                         while (true) {
                             DAdodcEvents_SinkHelper sink = (DAdodcEvents_SinkHelper)m_aEventSinkHelpers[index];
-                            if (sink.m_RecordsetChangeCompleteDelegate != null && (sink.m_RecordsetChangeCompleteDelegate.Equals(handler)) != default(bool)) {
+                            if (sink.m_RecordsetChangeCompleteDelegate != null && sink.m_RecordsetChangeCompleteDelegate.Equals(handler)) {
                                 m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                                 if (count > 1) {
@@ -742,7 +721,6 @@ namespace MSAdodcLib {
              finally {
                 System.Threading.Monitor.Exit(this);
             }
-            return;
         }
 
         /// <summary>
@@ -758,7 +736,7 @@ namespace MSAdodcLib {
                     if (0 < count) {
                         while (true) {
                             DAdodcEvents_SinkHelper sink = (DAdodcEvents_SinkHelper)m_aEventSinkHelpers[index];
-                            if (sink.m_EndOfRecordsetDelegate != null && (sink.m_EndOfRecordsetDelegate.Equals(handler)) != default(bool)) {
+                            if (sink.m_EndOfRecordsetDelegate != null && sink.m_EndOfRecordsetDelegate.Equals(handler)) {
                                 m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                                 if (count > 1) {
@@ -801,7 +779,6 @@ namespace MSAdodcLib {
              finally {
                 System.Threading.Monitor.Exit(this);
             }
-            return;
         }
 
         /// <summary>
@@ -817,7 +794,7 @@ namespace MSAdodcLib {
                     if (0 < count) {
                         while (true) {
                             DAdodcEvents_SinkHelper sink = (DAdodcEvents_SinkHelper)m_aEventSinkHelpers[index];
-                            if (sink.m_ErrorDelegate != null && (sink.m_ErrorDelegate.Equals(handler)) != default(bool)) {
+                            if (sink.m_ErrorDelegate != null && sink.m_ErrorDelegate.Equals(handler)) {
                                 m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                                 if (count > 1) {
@@ -860,7 +837,6 @@ namespace MSAdodcLib {
              finally {
                 System.Threading.Monitor.Exit(this);
             }
-            return;
         }
 
         /// <summary>
@@ -876,7 +852,7 @@ namespace MSAdodcLib {
                     if (0 < count) {
                         while (true) {
                             DAdodcEvents_SinkHelper sink = (DAdodcEvents_SinkHelper)m_aEventSinkHelpers[index];
-                            if (sink.m_MouseDownDelegate != null && (sink.m_MouseDownDelegate.Equals(handler)) != default(bool)) {
+                            if (sink.m_MouseDownDelegate != null && sink.m_MouseDownDelegate.Equals(handler)) {
                                 m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                                 if (count > 1) {
@@ -919,7 +895,6 @@ namespace MSAdodcLib {
              finally {
                 System.Threading.Monitor.Exit(this);
             }
-            return;
         }
 
         /// <summary>
@@ -935,7 +910,7 @@ namespace MSAdodcLib {
                     if (0 < count) {
                         while (true) {
                             DAdodcEvents_SinkHelper sink = (DAdodcEvents_SinkHelper)m_aEventSinkHelpers[index];
-                            if (sink.m_MouseMoveDelegate != null && (sink.m_MouseMoveDelegate.Equals(handler)) != default(bool)) {
+                            if (sink.m_MouseMoveDelegate != null && sink.m_MouseMoveDelegate.Equals(handler)) {
                                 m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                                 if (count > 1) {
@@ -978,7 +953,6 @@ namespace MSAdodcLib {
              finally {
                 System.Threading.Monitor.Exit(this);
             }
-            return;
         }
 
         /// <summary>
@@ -994,7 +968,7 @@ namespace MSAdodcLib {
                     if (0 < count) {
                         while (true) {
                             DAdodcEvents_SinkHelper sink = (DAdodcEvents_SinkHelper)m_aEventSinkHelpers[index];
-                            if (sink.m_MouseUpDelegate != null && (sink.m_MouseUpDelegate.Equals(handler)) != default(bool)) {
+                            if (sink.m_MouseUpDelegate != null && sink.m_MouseUpDelegate.Equals(handler)) {
                                 m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                                 if (count > 1) {
