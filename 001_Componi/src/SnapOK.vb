@@ -142,7 +142,7 @@ Errore:
 	Private Sub CreaIndice(ByVal CmdBrowse As String)
 		
 		Dim Cont As Object
-		Dim C2, C3, TotPag, P1, P2, P3, Intestazione As String
+		Dim C2, C3, Colonna1, Colonna2, Colonna3, Intestazione As String
 		Dim Pag As Integer
 		Dim Numero As Integer
 		Dim C1 As Integer
@@ -167,11 +167,10 @@ Errore:
 		
 		C2 = ""
 		C3 = ""
-		P1 = ""
-		P3 = ""
-		P2 = ""
+		Colonna3 = ""
+		Colonna1 = ""
+		Colonna2 = ""
 		Intestazione = ""
-		TotPag = ""
 		For Cont = 0 To File1.Items.Count - 1
 			If File1.GetSelected(Cont) = True Then Pag = Pag + 1
 		Next Cont
@@ -214,14 +213,14 @@ Errore:
 				'Prima colonna
 				Numero = Numero + 1
 				If Numero <= CDbl(C2) Then
-					P3 = P3 & "<a href=""" & Intestazione & """>" & VB6.GetItemString(File1, Cont) & "<br>"
+					Colonna1 = Colonna1 & "<a href=""" & Intestazione & """>" & VB6.GetItemString(File1, Cont) & "<br>"
 				Else
 					'Seconda colonna
 					If Numero > CDbl(C2) And Numero <= CDbl(C3) Then
-						P2 = P2 & "<a href=""" & Intestazione & """>" & VB6.GetItemString(File1, Cont) & "<br>"
+						Colonna2 = Colonna2 & "<a href=""" & Intestazione & """>" & VB6.GetItemString(File1, Cont) & "<br>"
 						'Terza colonna
 					Else
-						P1 = P1 & "<a href=""" & Intestazione & """>" & VB6.GetItemString(File1, Cont) & "<br>"
+						Colonna3 = Colonna3 & "<a href=""" & Intestazione & """>" & VB6.GetItemString(File1, Cont) & "<br>"
 					End If
 				End If
 			End If
@@ -241,14 +240,14 @@ Errore:
 		PrintLine(2, "     <td width=""30%""></td>")
 		PrintLine(2, "   </tr>")
 		PrintLine(2, "   <tr>")
-		PrintLine(2, "   <td valign=""top"" width=""30%"">" & P3 & "</a></td>")
+		PrintLine(2, "   <td valign=""top"" width=""30%"">" & Colonna1 & "</a></td>")
 		PrintLine(2, "    <td width=""5%""></td>")
 		If CDbl(C3) >= 1 Then
-			PrintLine(2, "  <td valign=""top"" width=""30%"">" & P2 & "</a></td>")
+			PrintLine(2, "  <td valign=""top"" width=""30%"">" & Colonna2 & "</a></td>")
 			PrintLine(2, "    <td width=""5%""></td>")
 		End If
 		If C1 >= 1 Then
-			PrintLine(2, "    <td valign=""top"" width=""30%"">" & P1 & "</a></td>")
+			PrintLine(2, "    <td valign=""top"" width=""30%"">" & Colonna3 & "</a></td>")
 			PrintLine(2, "  </tr>")
 		End If
 		PrintLine(2, "</table>")
