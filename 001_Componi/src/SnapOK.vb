@@ -265,7 +265,7 @@ Errore:
 			' The current directory is moved to CmdBrowse while Explorer starts and then put back
 			' to Dir1.Path. Shell does not wait for Explorer to finish.
 			ChDir(CmdBrowse)
-			Risp = Shell("Explorer """ & CmdBrowse & "\Indice.Html""", AppWinStyle.MaximizedFocus, False)
+			Shell("Explorer """ & CmdBrowse & "\Indice.Html""", AppWinStyle.MaximizedFocus, False)
 			ChDir(Dir1.Path)
 		End If
 		
